@@ -10,8 +10,10 @@ Public Class HauptForm
             If Reaktion = MsgBoxResult.Yes Then
                 SaveDataBase()
             End If
+            Datenbank_veraendert = False
         End If
-        Application.Exit()
+        ' Mono's Application.Exit raises FormClosing again on this form, so it is called only once.
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
 
     Private Sub HauptForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -4,8 +4,7 @@
 ''' </summary>
 Public Class InfoScreen
     Private Sub InfoScreen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ApplicationTitle.Text = My.Application.Info.Title
-        Version.Text = "Version " & My.Application.Info.Version.ToString
+        Version.Text = "Version " & GetType(InfoScreen).Assembly.GetName().Version.ToString
     End Sub
 
     Private Sub StartButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartButton.Click

@@ -1,0 +1,168 @@
+Imports System.Collections.Concurrent
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+Imports System.Windows.Forms
+Imports DietaryBurdenCalculator.My
+Imports Xunit
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program's forms on one UI thread, each test from a new start on the seed database, and
+''' answers the modal windows (message boxes, file, folder and print dialogs) that a job opens.
+''' </summary>
+Public Module Programm
+    Public ReadOnly Ordner As String = Path.Combine(Path.GetTempPath(), "dbc-tests-" & Process.GetCurrentProcess().Id)
+    ''' <summary>Where LoadDatabases reads the database in this process.</summary>
+    Public Datenbank As String
+    ''' <summary>Texts of the message boxes shown, in order.</summary>
+    Public ReadOnly Meldungen As New List(Of String)
+    ''' <summary>Button texts to press in the next message boxes; "OK", "Yes" or the first button when empty.</summary>
+    Public ReadOnly Antworten As New Queue(Of String)
+    ''' <summary>File name typed into the next file dialog.</summary>
+    Public Dateiname As String
+
+    Private ReadOnly Auftraege As New BlockingCollection(Of Action)
+    Private ReadOnly UIThread As Thread
+
+    Sub New()
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Ordner)
+        Datenbank = Path.Combine(Path.GetDirectoryName(Application.UserAppDataPath), "Data", "DietaryBurdenCalculator.sqlite")
+        UIThread = New Thread(Sub()
+                                  Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
+                                  Dim w As New Windows.Forms.Timer With {.Interval = 50}
+                                  AddHandler w.Tick, AddressOf Beantworten
+                                  w.Start()
+                                  For Each a In Auftraege.GetConsumingEnumerable()
+                                      a()
+                                  Next
+                              End Sub)
+        UIThread.SetApartmentState(ApartmentState.STA)
+        UIThread.IsBackground = True
+        UIThread.Start()
+    End Sub
+
+    ''' <summary>Runs the action on the UI thread and passes on what it throws.</summary>
+    Public Sub UI(ByVal a As Action)
+        Dim fehler As Exception = Nothing
+        Using fertig As New ManualResetEventSlim
+            Auftraege.Add(Sub()
+                              Try
+                                  a()
+                                  Application.DoEvents()
+                              Catch ex As Exception
+                                  fehler = ex
+                              End Try
+                              fertig.Set()
+                          End Sub)
+            fertig.Wait()
+        End Using
+        If fehler IsNot Nothing Then Throw New Exception(fehler.Message, fehler)
+    End Sub
+
+    ''' <summary>Ends any earlier run and starts the program as run.sh does: the start screen, then Start.</summary>
+    Public Sub Starte(Optional ByVal neueDatenbank As Boolean = True)
+        UI(Sub()
+               For Each f In Application.OpenForms.Cast(Of Form).ToList()
+                   f.Dispose()
+               Next
+               If neueDatenbank Then
+                   Directory.CreateDirectory(Path.GetDirectoryName(Datenbank))
+                   File.Delete(Datenbank)
+                   Using cn As New System.Data.SQLite.SQLiteConnection("Data Source=" & Datenbank)
+                       cn.Open()
+                       Using cmd As New System.Data.SQLite.SQLiteCommand(File.ReadAllText(Path.Combine(Quellordner(), "DietaryBurdenCalculator.sql")), cn)
+                           cmd.ExecuteNonQuery()
+                       End Using
+                   End Using
+               End If
+               ' A new process starts with these at their defaults.
+               NumUnloadedComponent = 0
+               Datenbank_veraendert = False
+               Meldungen.Clear()
+               Antworten.Clear()
+               MyProject.Forms.InfoScreen.Show()
+               Application.DoEvents()
+               MyProject.Forms.InfoScreen.StartButton.PerformClick()
+           End Sub)
+    End Sub
+
+    Public Function Quellordner() As String
+        Dim d = AppDomain.CurrentDomain.BaseDirectory
+        While Not File.Exists(Path.Combine(d, "src", "DietaryBurdenCalculator.sql"))
+            d = Path.GetDirectoryName(d.TrimEnd(Path.DirectorySeparatorChar))
+        End While
+        Return Path.Combine(d, "src")
+    End Function
+
+    Public ReadOnly Property Haupt As HauptForm
+        Get
+            Return MyProject.Forms.HauptForm
+        End Get
+    End Property
+
+    Public Function Liste(ByVal l As ListBox) As String()
+        Return l.Items.Cast(Of Object).Select(Function(o) o.ToString).ToArray()
+    End Function
+
+    Private Function Feld(ByVal o As Object, ByVal name As String) As Object
+        Dim t = o.GetType()
+        While t IsNot Nothing
+            Dim f = t.GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic)
+            If f IsNot Nothing Then Return f.GetValue(o)
+            t = t.BaseType
+        End While
+        Return Nothing
+    End Function
+
+    Private Sub Beantworten(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Visible OrElse Not f.Modal Then Continue For
+            If f.GetType().Name = "MessageBoxForm" Then
+                Meldungen.Add(CStr(Feld(f, "msgbox_text")))
+                Dim gewuenscht = If(Antworten.Count > 0, Antworten.Dequeue(), "")
+                Dim knoepfe = CType(Feld(f, "buttons"), Button()).Where(Function(b) b IsNot Nothing).ToList()
+                Dim knopf = If(knoepfe.FirstOrDefault(Function(b) b.Text.Replace("&", "") = gewuenscht),
+                               If(knoepfe.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "OK" OrElse b.Text.Replace("&", "") = "Yes"), knoepfe(0)))
+                knopf.PerformClick()
+            Else
+                Dim dialog = Feld(f, "owner")
+                If dialog Is Nothing Then Continue For
+                If TypeOf dialog Is FileDialog Then CType(Feld(dialog, "fileNameComboBox"), ComboBox).Text = Dateiname
+                For Each name In {"openSaveButton", "okButton", "accept_button"}
+                    Dim b = TryCast(Feld(dialog, name), Button)
+                    If b IsNot Nothing Then b.PerformClick() : Exit For
+                Next
+            End If
+        Next
+    End Sub
+End Module
+
+Public Module Hilfen
+    ''' <summary>Calls a protected On… method, as a click on the control does.</summary>
+    Public Sub Rufe(ByVal o As Object, ByVal methode As String, ByVal e As EventArgs)
+        o.GetType().GetMethod(methode, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(o, {e})
+    End Sub
+
+    Public Function PDFs() As String()
+        Dim d = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Return If(IO.Directory.Exists(d), IO.Directory.GetFiles(d, "*.pdf"), New String() {})
+    End Function
+
+    ''' <summary>Waits for the cups-pdf printer to write a new PDF and returns its text.</summary>
+    Public Function GedrucktesPDF(ByVal vorher As String()) As String
+        For i = 1 To 100
+            Dim neu = PDFs().Except(vorher).ToList()
+            If neu.Count > 0 Then
+                Threading.Thread.Sleep(1000)
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & neu(0) & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Dim text = p.StandardOutput.ReadToEnd()
+                p.WaitForExit()
+                Return text
+            End If
+            Threading.Thread.Sleep(200)
+        Next
+        Throw New Exception("No PDF was printed.")
+    End Function
+End Module

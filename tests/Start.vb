@@ -1,0 +1,22 @@
+Imports System.Windows.Forms
+Imports DietaryBurdenCalculator.My
+Imports Xunit
+
+Public Class Start
+    <Fact>
+    Public Sub Startbildschirm_oeffnet_Hauptfenster_und_Exit_beendet()
+        Starte()
+        UI(Sub()
+               Dim info = MyProject.Forms.InfoScreen
+               Assert.Equal("DietaryBurdenCalculator", info.ApplicationTitle.Text)
+               Assert.StartsWith("Version 1.", info.Version.Text)
+               Assert.Contains("IME", info.ImeLabel.Text)
+               Assert.False(info.Visible)
+               Assert.True(Haupt.Visible)
+               Assert.Equal({"Substance A", "Substance B", "Substance C"}, Liste(Haupt.SubstanceListBox))
+               Assert.Equal({"Wheat (grain)", "Maize (grain)", "Barley (grain)", "Soybean (meal)", "Rapeseed (meal)", "Pea (dry seed)", "Alfalfa (meal)"}, Liste(Haupt.AvailCompListBox))
+               Haupt.ExitButton.PerformClick()
+               Assert.Equal(0, Application.OpenForms.Count)
+           End Sub)
+    End Sub
+End Class
