@@ -422,7 +422,8 @@ Public Class Report
                 Using ms As New MemoryStream
                     ResultChart.SaveImage(ms, System.Windows.Forms.DataVisualization.Charting.ChartImageFormat.Jpeg)
                     Using bm As New Bitmap(ms)
-                        Clipboard.SetImage(bm)
+                        ' Mono's clipboard keeps the image itself, so it gets a copy that outlives bm.
+                        Clipboard.SetImage(New Bitmap(bm))
                     End Using
                 End Using
 
@@ -476,17 +477,16 @@ Public Class Report
         'Prints the chart, the table or the report text, depending on the selected tab.
         If ResultTabControl.SelectedIndex = 1 Then
 
-            ' The image passes through the clipboard, so printing the chart replaces whatever the
-            ' clipboard held. Chart and table print on a single page only.
+            ' Mono's clipboard gives no image back, so the image is copied directly instead of
+            ' through the clipboard. Chart and table print on a single page only.
             Dim newBm As Bitmap
             Using ms As New MemoryStream
                 ResultChart.SaveImage(ms, System.Windows.Forms.DataVisualization.Charting.ChartImageFormat.Jpeg)
                 Using bm As New Bitmap(ms)
-                    Clipboard.SetImage(bm)
+                    newBm = New Bitmap(bm)
                 End Using
             End Using
 
-            newBm = Clipboard.GetDataObject.GetData("Bitmap", True)
             e.Graphics.DrawImage(newBm, 0, 0)
             newBm.Dispose()
 
