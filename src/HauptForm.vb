@@ -776,7 +776,15 @@ Public Class HauptForm
 
     Private Sub DelButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DelButton.Click
         OptCompListBox.Items.Clear()
-        SubstanceListBox.Items.Remove(SubstanceListBox.SelectedItem)
+        ' The residues of the substances after the deleted one move up with their names.
+        Dim Index As Integer = SubstanceListBox.SelectedIndex
+        For i = Index To SubstanceListBox.Items.Count - 2
+            For j = 1 To AnzahlFutterkomponenten
+                Futtermatrix(i + 3, j) = Futtermatrix(i + 4, j)
+                ArtSchadstoffwert(i, j) = ArtSchadstoffwert(i + 1, j)
+            Next
+        Next
+        SubstanceListBox.Items.RemoveAt(Index)
         Datenbank_veraendert = True
         ReportButton.Visible = False
         ResultRichTextBox.Visible = False
