@@ -34,6 +34,8 @@ Module Allgemein
     Public UsedDescription(1000) As String
     Public Restriktionsdatenmatrix(1000, 1) As Double
     Public Trockenmassedatenmatrix(1000) As Double
+    Public ArtSchadstoffdatenmatrix(1000) As Integer
+    Public Kategoriedatenmatrix(1000) As String
     Public IFNCodedatenmatrix(1000) As String
 
     ' Components in the optimization

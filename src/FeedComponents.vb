@@ -81,9 +81,9 @@ Public Class FeedComponents
                 ' Data arrays are 1-based, so list item i reads index i + 1. The first two
                 ' Datenmatrix rows hold lipid and protein, and substance rows start at
                 ' SelectedIndex + 3.
-                .Rows.Add(Kategoriematrix(i + 1).ToString, HauptForm.AvailCompListBox.Items(i), Format(Datenmatrix(1, i + 1), "0.00"), Format(Datenmatrix(2, i + 1), "0.00"), Format(Trockenmassedatenmatrix(i + 1), "0.00"), _
+                .Rows.Add(Kategoriedatenmatrix(i + 1).ToString, HauptForm.AvailCompListBox.Items(i), Format(Datenmatrix(1, i + 1), "0.00"), Format(Datenmatrix(2, i + 1), "0.00"), Format(Trockenmassedatenmatrix(i + 1), "0.00"), _
                            Format(Restriktionsdatenmatrix(i + 1, 0), "0.00"), Format(Restriktionsdatenmatrix(i + 1, 1), "0.00"), _
-                           ArtSchadstoffwertName(ArtSchadstoffwert(HauptForm.SubstanceListBox.SelectedIndex, i + 1)), Format(Datenmatrix(HauptForm.SubstanceListBox.SelectedIndex + 3, i + 1), ""))
+                           ArtSchadstoffwertName(ArtSchadstoffdatenmatrix(i + 1)), Format(Datenmatrix(HauptForm.SubstanceListBox.SelectedIndex + 3, i + 1), ""))
             Next i
             .ReadOnly = True
         End With

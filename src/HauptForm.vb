@@ -214,6 +214,8 @@ Public Class HauptForm
         OptCompListBox.Items.Clear()
         Dim Zeiger As Integer = 0
         Dim j As Integer = 0
+        ' No substance is selected while one is being deleted.
+        If SubstanceListBox.SelectedIndex < 0 Then Exit Sub
 
         Zeiger = SubstanceListBox.SelectedIndex + 3
         j = 0
@@ -233,6 +235,8 @@ Public Class HauptForm
                 Restriktionsdatenmatrix(j, 0) = Restriktionsmatrix(i, 0)
                 Restriktionsdatenmatrix(j, 1) = Restriktionsmatrix(i, 1)
                 Trockenmassedatenmatrix(j) = Trockenmassematrix(i)
+                ArtSchadstoffdatenmatrix(j) = ArtSchadstoffwert(SubstanceListBox.SelectedIndex, i)
+                Kategoriedatenmatrix(j) = Kategoriematrix(i)
             End If
         Next
     End Sub
@@ -377,10 +381,10 @@ Public Class HauptForm
                 ' Matching is by display text. When several available entries share a text, each
                 ' match overwrites the same slot and the last one wins.
                 If OptCompListBox.Items.Item(i) = AvailCompListBox.Items.Item(Zeiger) Then
-                    Kategorie(i + 1) = Kategoriematrix(Zeiger + 1)
+                    Kategorie(i + 1) = Kategoriedatenmatrix(Zeiger + 1)
                     Commodity(i + 1) = Commoditymatrix(Zeiger + 1)
                     Futtername(i + 1) = Futternamematrix(Zeiger + 1)
-                    BenutzteArtSchadstoff(i + 1) = ArtSchadstoffwert(Schadstoffnummer, Zeiger)
+                    BenutzteArtSchadstoff(i + 1) = ArtSchadstoffdatenmatrix(Zeiger + 1)
                     For j = 1 To 2
                         Matrix(j, i + 1) = Datenmatrix(j, Zeiger + 1)
                     Next

@@ -116,7 +116,7 @@ Public Class Report
         Bericht.AppendLine()
 
         ' List items are 0-based, while Restriktion, Trockenmasse, Zielfunktion and Ergebnisvektor
-        ' are 1-based, hence Komponente + 1. BenutzteArtSchadstoff is read 0-based.
+        ' are 1-based, hence Komponente + 1.
         For Komponente = 0 To HauptForm.OptCompListBox.Items.Count - 1
             Bericht.Append(" " + HauptForm.OptCompListBox.Items(Komponente) + vbTab + Format(Restriktion(Komponente + 1), "0.00") + "%")
             Bericht.AppendLine()
@@ -125,7 +125,7 @@ Public Class Report
         ' Unloaded components are not in OptCompListBox and are listed from their own 1-based
         ' arrays.
         For Index_unloaded = 1 To NumUnloadedComponent
-            Bericht.Append(" " + UnloadedComponent_Name(Index_unloaded).ToString + "(" + UnloadedComponent_Commodity(Index_unloaded).ToString + ")" + vbTab + Format(UnloadedComponent_Restriction(Index_unloaded, 0), "0.00") + "%")
+            Bericht.Append(" " + UnloadedComponent_Name(Index_unloaded).ToString + "(" + UnloadedComponent_Commodity(Index_unloaded).ToString + ")" + vbTab + Format(Restriktion(AnzahlbenutzteFutterkomponenten - (NumUnloadedComponent - Index_unloaded)), "0.00") + "%")
             Bericht.AppendLine()
         Next
 
@@ -155,10 +155,10 @@ Public Class Report
             ' 88% dry matter gives 2.000 × 88 / 100 = 1.760 mg/kg. Without a dry matter value, the
             ' dry-matter figure is printed unchanged.
             If Trockenmasse(Komponente + 1) <> 0 Then
-                Bericht.Append(" " + HauptForm.OptCompListBox.Items(Komponente) + vbTab + Format(Zielfunktion(Komponente + 1) * Trockenmasse(Komponente + 1) / 100, "0.000") + " mg/kg " + "(" + ArtSchadstoffwertName(BenutzteArtSchadstoff(Komponente)) + ")")
+                Bericht.Append(" " + HauptForm.OptCompListBox.Items(Komponente) + vbTab + Format(Zielfunktion(Komponente + 1) * Trockenmasse(Komponente + 1) / 100, "0.000") + " mg/kg " + "(" + ArtSchadstoffwertName(BenutzteArtSchadstoff(Komponente + 1)) + ")")
                 Bericht.AppendLine()
             Else
-                Bericht.Append(" " + HauptForm.OptCompListBox.Items(Komponente) + vbTab + Format(Zielfunktion(Komponente + 1), "0.000") + " mg/kg " + "(" + ArtSchadstoffwertName(BenutzteArtSchadstoff(Komponente)) + ")")
+                Bericht.Append(" " + HauptForm.OptCompListBox.Items(Komponente) + vbTab + Format(Zielfunktion(Komponente + 1), "0.000") + " mg/kg " + "(" + ArtSchadstoffwertName(BenutzteArtSchadstoff(Komponente + 1)) + ")")
                 Bericht.AppendLine()
             End If
         Next Komponente
@@ -169,7 +169,7 @@ Public Class Report
         Bericht.AppendLine()
 
         For Komponente = 0 To HauptForm.OptCompListBox.Items.Count - 1
-            Bericht.Append(" " + HauptForm.OptCompListBox.Items(Komponente) + vbTab + Format(Zielfunktion(Komponente + 1), "0.000") + " mg/kg " + "(" + ArtSchadstoffwertName(BenutzteArtSchadstoff(Komponente)) + ")")
+            Bericht.Append(" " + HauptForm.OptCompListBox.Items(Komponente) + vbTab + Format(Zielfunktion(Komponente + 1), "0.000") + " mg/kg " + "(" + ArtSchadstoffwertName(BenutzteArtSchadstoff(Komponente + 1)) + ")")
             Bericht.AppendLine()
         Next Komponente
 
@@ -303,7 +303,7 @@ Public Class Report
             For component = 0 To HauptForm.OptCompListBox.Items.Count - 1 Step 1
                 ' Datenmatrix row 1 holds lipid and row 2 holds protein. The residue row is the
                 ' selected substance's list index + 3, so the first substance reads row 3.
-                .Rows.Add(Kategorie(component + 1).ToString, HauptForm.OptCompListBox.Items(component), Format(Datenmatrix(1, component + 1), "0.00"), Format(Datenmatrix(2, component + 1), "0.00"), Format(Restriktion(component + 1), "0.00"), ArtSchadstoffwertName(BenutzteArtSchadstoff(component)), Format(Datenmatrix(HauptForm.SubstanceListBox.SelectedIndex + 3, component + 1), ""), Format(Ergebnisvektor(component + 1), "0.00"), Format(Ergebnisvektor(component + 1) * Zielfunktion(component + 1) / summe * 100, "0.00"))
+                .Rows.Add(Kategorie(component + 1).ToString, HauptForm.OptCompListBox.Items(component), Format(Datenmatrix(1, component + 1), "0.00"), Format(Datenmatrix(2, component + 1), "0.00"), Format(Restriktion(component + 1), "0.00"), ArtSchadstoffwertName(BenutzteArtSchadstoff(component + 1)), Format(Datenmatrix(HauptForm.SubstanceListBox.SelectedIndex + 3, component + 1), ""), Format(Ergebnisvektor(component + 1), "0.00"), Format(Ergebnisvektor(component + 1) * Zielfunktion(component + 1) / summe * 100, "0.00"))
             Next
             NumFeedComp = HauptForm.OptCompListBox.Items.Count
 

@@ -38,6 +38,35 @@ Public Class Bericht
     End Sub
 
     <Fact>
+    Public Sub Rueckstandsart_jeder_Komponente_in_Details_Bericht_und_Tabelle()
+        Dim arten = {"STMR", "STMR", "MRL", "STMR-P", "HR-P", "HR", "MRL"}
+        Starte()
+        UI(Sub()
+               Haupt.DetailsButton.PerformClick()
+               Dim g = MyProject.Forms.FeedComponents.ComponentsDataGridView
+               Assert.Equal(arten, g.Rows.Cast(Of DataGridViewRow).Select(Function(z) z.Cells("ResidueInput").Value))
+               Assert.Equal("Pulses", g(0, 5).Value)
+               MyProject.Forms.FeedComponents.Close()
+               Dim r = OeffneBericht()
+               Assert.Equal(arten, r.ResultDataGridView.Rows.Cast(Of DataGridViewRow).Take(7).Select(Function(z) z.Cells("ResidueInput").Value))
+               Assert.Contains(" Pea (dry seed)" & vbTab & "0.150 mg/kg (HR)", r.ReportRichTextBox.Text)
+               Assert.Contains(" Pea (dry seed)" & vbTab & "0.170 mg/kg (HR)", r.ReportRichTextBox.Text)
+               Assert.Equal("Pulses", r.ResultDataGridView(0, 5).Value)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Hoechstanteil_der_unbelasteten_Komponenten_fuer_Forelle()
+        Starte()
+        UI(Sub()
+               Haupt.TroutRadioButton.Checked = True
+               Dim text = OeffneBericht().ReportRichTextBox.Text
+               Assert.Contains(" Fish(meal)" & vbTab & "60.00%", text)
+               Assert.Contains(" Fish(oil)" & vbTab & "20.00%", text)
+           End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Speichern_auf_jedem_Reiter_und_Alles_speichern()
         Starte()
         UI(Sub()
