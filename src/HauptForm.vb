@@ -202,7 +202,10 @@ Public Class HauptForm
     End Sub
 
     Private Sub ExitButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitButton.Click
-        Application.Exit()
+        ' Closing asks to save a changed database in HauptForm_FormClosing before the program ends.
+        ' Under Mono, Application.Exit would close the start screen first, and the message loop
+        ' then no longer ends once the question was asked.
+        Me.Close()
     End Sub
 
     Private Sub SubstanceListBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SubstanceListBox.SelectedIndexChanged

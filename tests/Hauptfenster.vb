@@ -83,10 +83,8 @@ Public Class Hauptfenster
     <Fact>
     Public Sub Programm_Exit_beendet()
         Starte()
-        UI(Sub()
-               Haupt.ExitToolStripMenuItem.PerformClick()
-               Assert.Equal(0, Application.OpenForms.Count)
-           End Sub)
+        UI(Sub() Haupt.ExitToolStripMenuItem.PerformClick())
+        Assert.True(Beendet())
     End Sub
 
     <Fact>

@@ -1,4 +1,3 @@
-Imports System.Collections.Concurrent
 Imports System.IO
 Imports System.Reflection
 Imports System.Threading
@@ -9,7 +8,7 @@ Imports Xunit
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Runs the program's forms on one UI thread, each test from a new start on the seed database, and
+''' Starts the program for each test, by default on the seed database, and
 ''' answers the modal windows (message boxes, file, folder and print dialogs) that a job opens.
 ''' </summary>
 Public Module Programm
@@ -23,70 +22,77 @@ Public Module Programm
     ''' <summary>File name typed into the next file dialog.</summary>
     Public Dateiname As String
 
-    Private ReadOnly Auftraege As New BlockingCollection(Of Action)
-    Private ReadOnly UIThread As Thread
+    Private Ziel As Control
+    Private UIThread As Thread
 
     Sub New()
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Ordner)
         Datenbank = Path.Combine(Path.GetDirectoryName(Application.UserAppDataPath), "Data", "DietaryBurdenCalculator.sqlite")
-        UIThread = New Thread(Sub()
-                                  Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
-                                  Dim w As New Windows.Forms.Timer With {.Interval = 50}
-                                  AddHandler w.Tick, AddressOf Beantworten
-                                  w.Start()
-                                  For Each a In Auftraege.GetConsumingEnumerable()
-                                      a()
-                                  Next
-                              End Sub)
-        UIThread.SetApartmentState(ApartmentState.STA)
-        UIThread.IsBackground = True
-        UIThread.Start()
     End Sub
 
-    ''' <summary>Runs the action on the UI thread and passes on what it throws.</summary>
+    ''' <summary>Runs the action in the running program's message loop and passes on what it throws.</summary>
     Public Sub UI(ByVal a As Action)
         Dim fehler As Exception = Nothing
-        Using fertig As New ManualResetEventSlim
-            Auftraege.Add(Sub()
-                              Try
-                                  a()
-                                  Application.DoEvents()
-                              Catch ex As Exception
-                                  fehler = ex
-                              End Try
-                              fertig.Set()
-                          End Sub)
-            fertig.Wait()
-        End Using
+        Ziel.Invoke(New MethodInvoker(Sub()
+                                          Try
+                                              a()
+                                          Catch ex As Exception
+                                              fehler = ex
+                                          End Try
+                                      End Sub))
         If fehler IsNot Nothing Then Throw New Exception(fehler.Message, fehler)
     End Sub
 
-    ''' <summary>Ends any earlier run and starts the program as run.sh does: the start screen, then Start.</summary>
+    ''' <summary>Ends an earlier run, then starts the program as run.sh does, on its own thread with
+    ''' its own message loop: the start screen, then Start.</summary>
     Public Sub Starte(Optional ByVal neueDatenbank As Boolean = True)
-        UI(Sub()
-               For Each f In Application.OpenForms.Cast(Of Form).ToList()
-                   f.Dispose()
-               Next
-               If neueDatenbank Then
-                   Directory.CreateDirectory(Path.GetDirectoryName(Datenbank))
-                   File.Delete(Datenbank)
-                   Using cn As New System.Data.SQLite.SQLiteConnection("Data Source=" & Datenbank)
-                       cn.Open()
-                       Using cmd As New System.Data.SQLite.SQLiteCommand(File.ReadAllText(Path.Combine(Quellordner(), "DietaryBurdenCalculator.sql")), cn)
-                           cmd.ExecuteNonQuery()
-                       End Using
-                   End Using
-               End If
-               ' A new process starts with these at their defaults.
-               NumUnloadedComponent = 0
-               Datenbank_veraendert = False
-               Meldungen.Clear()
-               Antworten.Clear()
-               MyProject.Forms.InfoScreen.Show()
-               Application.DoEvents()
-               MyProject.Forms.InfoScreen.StartButton.PerformClick()
-           End Sub)
+        If UIThread IsNot Nothing AndAlso UIThread.IsAlive Then
+            ' Closes the newest window first, as a user does.
+            UI(Sub()
+                   Datenbank_veraendert = False
+                   For Each f In Application.OpenForms.Cast(Of Form).Reverse().ToList()
+                       If Not f.IsDisposed Then f.Close()
+                   Next
+               End Sub)
+            Assert.True(Beendet(), "The earlier run did not end.")
+        End If
+        If neueDatenbank Then
+            Directory.CreateDirectory(Path.GetDirectoryName(Datenbank))
+            File.Delete(Datenbank)
+            Using cn As New System.Data.SQLite.SQLiteConnection("Data Source=" & Datenbank)
+                cn.Open()
+                Using cmd As New System.Data.SQLite.SQLiteCommand(File.ReadAllText(Path.Combine(Quellordner(), "DietaryBurdenCalculator.sql")), cn)
+                    cmd.ExecuteNonQuery()
+                End Using
+            End Using
+        End If
+        ' A new process starts with these at their defaults.
+        NumUnloadedComponent = 0
+        Datenbank_veraendert = False
+        Meldungen.Clear()
+        Antworten.Clear()
+        Using bereit As New ManualResetEventSlim
+            UIThread = New Thread(Sub()
+                                      Ziel = New Control()
+                                      Ziel.CreateControl()
+                                      Dim w As New Windows.Forms.Timer With {.Interval = 50}
+                                      AddHandler w.Tick, AddressOf Beantworten
+                                      w.Start()
+                                      bereit.Set()
+                                      MyApplication.Main(New String() {})
+                                  End Sub)
+            UIThread.SetApartmentState(ApartmentState.STA)
+            UIThread.IsBackground = True
+            UIThread.Start()
+            bereit.Wait()
+        End Using
+        UI(Sub() MyProject.Forms.InfoScreen.StartButton.PerformClick())
     End Sub
+
+    ''' <summary>Whether the program has ended: its message loop returned.</summary>
+    Public Function Beendet() As Boolean
+        Return UIThread.Join(10000)
+    End Function
 
     Public Function Quellordner() As String
         Dim d = AppDomain.CurrentDomain.BaseDirectory

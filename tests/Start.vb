@@ -16,7 +16,7 @@ Public Class Start
                Assert.Equal({"Substance A", "Substance B", "Substance C"}, Liste(Haupt.SubstanceListBox))
                Assert.Equal({"Wheat (grain)", "Maize (grain)", "Barley (grain)", "Soybean (meal)", "Rapeseed (meal)", "Pea (dry seed)", "Alfalfa (meal)"}, Liste(Haupt.AvailCompListBox))
                Haupt.ExitButton.PerformClick()
-               Assert.Equal(0, Application.OpenForms.Count)
            End Sub)
+        Assert.True(Beendet())
     End Sub
 End Class
