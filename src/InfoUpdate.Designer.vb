@@ -42,14 +42,14 @@ Partial Class InfoUpdate
         Me.UpdateLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
         Me.UpdateLabel.Location = New System.Drawing.Point(24, 56)
         Me.UpdateLabel.Name = "UpdateLabel"
-        Me.UpdateLabel.Size = New System.Drawing.Size(340, 60)
+        Me.UpdateLabel.Size = New System.Drawing.Size(340, 80)
         Me.UpdateLabel.TabIndex = 1
         Me.UpdateLabel.Text = "Newer versions of this program are available from the institute that issued it (IME)."
         '
         'OKButton
         '
         Me.OKButton.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
-        Me.OKButton.Location = New System.Drawing.Point(263, 125)
+        Me.OKButton.Location = New System.Drawing.Point(263, 140)
         Me.OKButton.Name = "OKButton"
         Me.OKButton.Size = New System.Drawing.Size(101, 42)
         Me.OKButton.TabIndex = 2
@@ -60,7 +60,7 @@ Partial Class InfoUpdate
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(120.0!, 120.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
-        Me.ClientSize = New System.Drawing.Size(380, 180)
+        Me.ClientSize = New System.Drawing.Size(380, 195)
         Me.Controls.Add(Me.OKButton)
         Me.Controls.Add(Me.UpdateLabel)
         Me.Controls.Add(Me.VersionLabel)

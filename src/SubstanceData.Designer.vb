@@ -74,26 +74,26 @@ Partial Class SubstanceData
         Me.CropColumn.HeaderText = "Crop"
         Me.CropColumn.Name = "CropColumn"
         Me.CropColumn.ReadOnly = True
-        Me.CropColumn.Width = 180
+        Me.CropColumn.Width = 150
         '
         'CommodityColumn
         '
         Me.CommodityColumn.HeaderText = "Commodity"
         Me.CommodityColumn.Name = "CommodityColumn"
         Me.CommodityColumn.ReadOnly = True
-        Me.CommodityColumn.Width = 180
+        Me.CommodityColumn.Width = 150
         '
         'ResidueInputColumn
         '
         Me.ResidueInputColumn.HeaderText = "Residue input value"
         Me.ResidueInputColumn.Name = "ResidueInputColumn"
-        Me.ResidueInputColumn.Width = 140
+        Me.ResidueInputColumn.Width = 160
         '
         'ResidueColumn
         '
         Me.ResidueColumn.HeaderText = "Residue (mg/kg)"
         Me.ResidueColumn.Name = "ResidueColumn"
-        Me.ResidueColumn.Width = 140
+        Me.ResidueColumn.Width = 150
         '
         'SaveButton
         '
