@@ -81,7 +81,10 @@ Public Class Hauptfenster
     End Sub
 
     <Fact>
-    Public Sub Programm_Exit_beendet()
+    Public Sub Exit_und_Programm_exit_beenden()
+        Starte()
+        UI(Sub() Haupt.ExitButton.PerformClick())
+        Assert.True(Beendet())
         Starte()
         UI(Sub() Haupt.ExitToolStripMenuItem.PerformClick())
         Assert.True(Beendet())

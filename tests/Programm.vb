@@ -45,7 +45,7 @@ Public Module Programm
 
     ''' <summary>Ends an earlier run, then starts the program as run.sh does, on its own thread with
     ''' its own message loop: the start screen, then Start.</summary>
-    Public Sub Starte(Optional ByVal neueDatenbank As Boolean = True)
+    Public Sub Starte(Optional ByVal neueDatenbank As Boolean = True, Optional ByVal start As Boolean = True)
         If UIThread IsNot Nothing AndAlso UIThread.IsAlive Then
             ' Closes the newest window first, as a user does.
             UI(Sub()
@@ -86,7 +86,7 @@ Public Module Programm
             UIThread.Start()
             bereit.Wait()
         End Using
-        UI(Sub() MyProject.Forms.InfoScreen.StartButton.PerformClick())
+        If start Then UI(Sub() MyProject.Forms.InfoScreen.StartButton.PerformClick())
     End Sub
 
     ''' <summary>Whether the program has ended: its message loop returned.</summary>

@@ -4,7 +4,7 @@ Imports Xunit
 
 Public Class Start
     <Fact>
-    Public Sub Startbildschirm_oeffnet_Hauptfenster_und_Exit_beendet()
+    Public Sub Startbildschirm_Start_oeffnet_Hauptfenster_Exit_beendet()
         Starte()
         UI(Sub()
                Dim info = MyProject.Forms.InfoScreen
@@ -15,7 +15,11 @@ Public Class Start
                Assert.True(Haupt.Visible)
                Assert.Equal({"Substance A", "Substance B", "Substance C"}, Liste(Haupt.SubstanceListBox))
                Assert.Equal({"Wheat (grain)", "Maize (grain)", "Barley (grain)", "Soybean (meal)", "Rapeseed (meal)", "Pea (dry seed)", "Alfalfa (meal)"}, Liste(Haupt.AvailCompListBox))
-               Haupt.ExitButton.PerformClick()
+           End Sub)
+        Starte(start:=False)
+        UI(Sub()
+               Assert.True(MyProject.Forms.InfoScreen.Visible)
+               MyProject.Forms.InfoScreen.ExitButton.PerformClick()
            End Sub)
         Assert.True(Beendet())
     End Sub
