@@ -130,8 +130,9 @@ Module Allgemein
                             SQLCmd = New SQLiteCommand("ALTER TABLE Feedstuff ADD COLUMN ResidueValue_" & i & " REAL NOT NULL DEFAULT 0", cn, tr)
                             SQLCmd.ExecuteNonQuery()
                         End If
+                        SQLCmd = New SQLiteCommand("UPDATE Feedstuff SET ResidueInputValue_" & i & " = @Art, ResidueValue_" & i & " = @Wert WHERE rowid = @Zeile", cn, tr)
                         For j = 1 To Math.Min(AnzahlFutterkomponenten, Zeilen.Count)
-                            SQLCmd = New SQLiteCommand("UPDATE Feedstuff SET ResidueInputValue_" & i & " = @Art, ResidueValue_" & i & " = @Wert WHERE rowid = @Zeile", cn, tr)
+                            SQLCmd.Parameters.Clear()
                             SQLCmd.Parameters.AddWithValue("@Art", ArtSchadstoffwert(i, j))
                             SQLCmd.Parameters.AddWithValue("@Wert", Futtermatrix(i + 3, j))
                             SQLCmd.Parameters.AddWithValue("@Zeile", Zeilen(j - 1))
