@@ -69,8 +69,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
         Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As T)
             MyBase.InsertItem(index, item)
-            Dim s = TryCast(item, Series)
-            If s IsNot Nothing Then s.Points.Owner = Owner
             Owner.Invalidate()
         End Sub
 
@@ -92,6 +90,12 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
     Public Class SeriesCollection
         Inherits ChartElementCollection(Of Series)
+
+        ''' <summary>Points added to the series repaint the chart too.</summary>
+        Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As Series)
+            item.Points.Owner = Owner
+            MyBase.InsertItem(index, item)
+        End Sub
 
         Public Overloads Function Add(ByVal name As String) As Series
             Dim s As New Series With {.Name = name}
