@@ -286,7 +286,7 @@ Public Class Report
     ''' </summary>
     Public Sub WriteTable()
 
-        Dim NumFeedComp, component, nindex_unloaded As Integer
+        Dim NumFeedComp, component, nindex_unloaded, Spalte As Integer
 
         With ResultDataGridView
 
@@ -303,7 +303,10 @@ Public Class Report
             For component = 0 To HauptForm.OptCompListBox.Items.Count - 1 Step 1
                 ' Datenmatrix row 1 holds lipid and row 2 holds protein. The residue row is the
                 ' selected substance's list index + 3, so the first substance reads row 3.
-                .Rows.Add(Kategorie(component + 1).ToString, HauptForm.OptCompListBox.Items(component), Format(Datenmatrix(1, component + 1), "0.00"), Format(Datenmatrix(2, component + 1), "0.00"), Format(Restriktion(component + 1), "0.00"), ArtSchadstoffwertName(BenutzteArtSchadstoff(component + 1)), Format(Datenmatrix(HauptForm.SubstanceListBox.SelectedIndex + 3, component + 1), ""), Format(Ergebnisvektor(component + 1), "0.00"), Format(Ergebnisvektor(component + 1) * Zielfunktion(component + 1) / summe * 100, "0.00"))
+                ' Datenmatrix is in the order of AvailCompListBox, so the column is found there by
+                ' text, as Laden does.
+                Spalte = HauptForm.AvailCompListBox.Items.IndexOf(HauptForm.OptCompListBox.Items(component)) + 1
+                .Rows.Add(Kategorie(component + 1).ToString, HauptForm.OptCompListBox.Items(component), Format(Datenmatrix(1, Spalte), "0.00"), Format(Datenmatrix(2, Spalte), "0.00"), Format(Restriktion(component + 1), "0.00"), ArtSchadstoffwertName(BenutzteArtSchadstoff(component + 1)), Format(Datenmatrix(HauptForm.SubstanceListBox.SelectedIndex + 3, Spalte), ""), Format(Ergebnisvektor(component + 1), "0.00"), Format(Ergebnisvektor(component + 1) * Zielfunktion(component + 1) / summe * 100, "0.00"))
             Next
             NumFeedComp = HauptForm.OptCompListBox.Items.Count
 

@@ -56,6 +56,22 @@ Public Class Bericht
     End Sub
 
     <Fact>
+    Public Sub Tabelle_zeigt_die_Werte_jeder_gewaehlten_Komponente()
+        Starte()
+        UI(Sub()
+               Haupt.SubstanceListBox.SelectedIndex = 1
+               For Each k In {0, 2, 4}
+                   Haupt.AvailCompListBox.SetSelected(k, True)
+               Next
+               Haupt.inButton.PerformClick()
+               Haupt.OptimizeButton.PerformClick()
+               Haupt.ReportButton.PerformClick()
+               Dim zeilen = MyProject.Forms.Report.ResultDataGridView.Rows.Cast(Of DataGridViewRow).Take(3).Select(Function(z) String.Join(" ", z.Cells("Crop").Value, z.Cells("Lipid").Value, z.Cells("Protein").Value, z.Cells("Residue").Value))
+               Assert.Equal({"Wheat (grain) 2.00 13.00 0.02", "Soybean (meal) 2.00 50.00 0.4", "Pea (dry seed) 1.50 24.00 0.2"}, zeilen)
+           End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Hoechstanteil_der_unbelasteten_Komponenten_fuer_Forelle()
         Starte()
         UI(Sub()
