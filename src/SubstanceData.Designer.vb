@@ -27,8 +27,10 @@ Partial Class SubstanceData
         Me.ResidueDataGridView = New System.Windows.Forms.DataGridView()
         Me.CropColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.CommodityColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.ResidueInputColumn = New System.Windows.Forms.DataGridViewComboBoxColumn()
+        Me.ResidueInputColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.ResidueColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ResidueInputLabel = New System.Windows.Forms.Label()
+        Me.ResidueInputComboBox = New System.Windows.Forms.ComboBox()
         Me.SaveButton = New System.Windows.Forms.Button()
         Me.DiscardButton = New System.Windows.Forms.Button()
         CType(Me.ResidueDataGridView, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -74,6 +76,7 @@ Partial Class SubstanceData
         Me.CropColumn.HeaderText = "Crop"
         Me.CropColumn.Name = "CropColumn"
         Me.CropColumn.ReadOnly = True
+        Me.CropColumn.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.CropColumn.Width = 150
         '
         'CommodityColumn
@@ -81,19 +84,44 @@ Partial Class SubstanceData
         Me.CommodityColumn.HeaderText = "Commodity"
         Me.CommodityColumn.Name = "CommodityColumn"
         Me.CommodityColumn.ReadOnly = True
+        Me.CommodityColumn.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.CommodityColumn.Width = 150
         '
         'ResidueInputColumn
         '
         Me.ResidueInputColumn.HeaderText = "Residue input value"
         Me.ResidueInputColumn.Name = "ResidueInputColumn"
+        Me.ResidueInputColumn.ReadOnly = True
+        Me.ResidueInputColumn.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.ResidueInputColumn.Width = 160
         '
         'ResidueColumn
         '
         Me.ResidueColumn.HeaderText = "Residue (mg/kg)"
         Me.ResidueColumn.Name = "ResidueColumn"
+        Me.ResidueColumn.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.ResidueColumn.Width = 150
+        '
+        'ResidueInputLabel
+        '
+        Me.ResidueInputLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.ResidueInputLabel.AutoSize = True
+        Me.ResidueInputLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
+        Me.ResidueInputLabel.Location = New System.Drawing.Point(12, 403)
+        Me.ResidueInputLabel.Name = "ResidueInputLabel"
+        Me.ResidueInputLabel.Size = New System.Drawing.Size(150, 20)
+        Me.ResidueInputLabel.TabIndex = 3
+        Me.ResidueInputLabel.Text = "Residue input value"
+        '
+        'ResidueInputComboBox
+        '
+        Me.ResidueInputComboBox.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.ResidueInputComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ResidueInputComboBox.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
+        Me.ResidueInputComboBox.Location = New System.Drawing.Point(180, 400)
+        Me.ResidueInputComboBox.Name = "ResidueInputComboBox"
+        Me.ResidueInputComboBox.Size = New System.Drawing.Size(120, 28)
+        Me.ResidueInputComboBox.TabIndex = 4
         '
         'SaveButton
         '
@@ -101,7 +129,7 @@ Partial Class SubstanceData
         Me.SaveButton.Location = New System.Drawing.Point(464, 390)
         Me.SaveButton.Name = "SaveButton"
         Me.SaveButton.Size = New System.Drawing.Size(101, 46)
-        Me.SaveButton.TabIndex = 3
+        Me.SaveButton.TabIndex = 5
         Me.SaveButton.Text = "Save"
         Me.SaveButton.UseVisualStyleBackColor = True
         '
@@ -111,7 +139,7 @@ Partial Class SubstanceData
         Me.DiscardButton.Location = New System.Drawing.Point(571, 390)
         Me.DiscardButton.Name = "DiscardButton"
         Me.DiscardButton.Size = New System.Drawing.Size(101, 46)
-        Me.DiscardButton.TabIndex = 4
+        Me.DiscardButton.TabIndex = 6
         Me.DiscardButton.Text = "Cancel"
         Me.DiscardButton.UseVisualStyleBackColor = True
         '
@@ -122,6 +150,8 @@ Partial Class SubstanceData
         Me.ClientSize = New System.Drawing.Size(684, 446)
         Me.Controls.Add(Me.DiscardButton)
         Me.Controls.Add(Me.SaveButton)
+        Me.Controls.Add(Me.ResidueInputComboBox)
+        Me.Controls.Add(Me.ResidueInputLabel)
         Me.Controls.Add(Me.ResidueDataGridView)
         Me.Controls.Add(Me.NameTextBox)
         Me.Controls.Add(Me.NameLabel)
@@ -137,8 +167,10 @@ Partial Class SubstanceData
     Friend WithEvents ResidueDataGridView As System.Windows.Forms.DataGridView
     Friend WithEvents CropColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents CommodityColumn As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ResidueInputColumn As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents ResidueInputColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents ResidueColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ResidueInputLabel As System.Windows.Forms.Label
+    Friend WithEvents ResidueInputComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents SaveButton As System.Windows.Forms.Button
     Friend WithEvents DiscardButton As System.Windows.Forms.Button
 End Class

@@ -10,7 +10,7 @@ Public Class SubstanceData
     Private Sub SubstanceData_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         DesignCursor(Me)
         Dim Index As Integer = HauptForm.SubstanceListBox.SelectedIndex
-        ResidueInputColumn.Items.AddRange(ArtSchadstoffwertName)
+        ResidueInputComboBox.Items.AddRange(ArtSchadstoffwertName)
 
         If AddSubstance = True Then
             NameTextBox.Text = ""
@@ -25,10 +25,13 @@ Public Class SubstanceData
                 ResidueDataGridView.Rows.Add(Futternamematrix(j), Commoditymatrix(j), ArtSchadstoffwertName(ArtSchadstoffwert(Index, j)), Futtermatrix(Index + 3, j).ToString)
             End If
         Next
+        ' Mono makes the first row current while it is added, before its values are set.
+        ResidueDataGridView_CurrentCellChanged(sender, e)
     End Sub
 
     Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
         Dim Werte(AnzahlFutterkomponenten) As Double
+        Dim Arten(AnzahlFutterkomponenten) As Integer
         Dim i As Integer
 
         If NameTextBox.Text.Trim = "" Then
@@ -39,6 +42,11 @@ Public Class SubstanceData
         For j = 1 To AnzahlFutterkomponenten
             If Not Double.TryParse(ResidueDataGridView(ResidueColumn.Index, j - 1).Value, Werte(j)) Then
                 MsgBox("The residue of " & Futternamematrix(j) & " (" & Commoditymatrix(j) & ") is not a number.", vbInformation)
+                Exit Sub
+            End If
+            Arten(j) = Array.IndexOf(ArtSchadstoffwertName, ResidueDataGridView(ResidueInputColumn.Index, j - 1).Value)
+            If Arten(j) < 0 Then
+                MsgBox("The residue input value of " & Futternamematrix(j) & " (" & Commoditymatrix(j) & ") is not one of " & String.Join(", ", ArtSchadstoffwertName) & ".", vbInformation)
                 Exit Sub
             End If
         Next
@@ -52,7 +60,7 @@ Public Class SubstanceData
             End If
             For j = 1 To AnzahlFutterkomponenten
                 Futtermatrix(i + 3, j) = Werte(j)
-                ArtSchadstoffwert(i, j) = Array.IndexOf(ArtSchadstoffwertName, ResidueDataGridView(ResidueInputColumn.Index, j - 1).Value)
+                ArtSchadstoffwert(i, j) = Arten(j)
             Next
             .SelectedIndex = i
             HauptForm.Futterliste_aktualisieren()
@@ -63,6 +71,19 @@ Public Class SubstanceData
             End If
         End With
         Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The residue input type of the grid's current row is chosen in ResidueInputComboBox: Mono's
+    ''' DataGridViewComboBoxCell opens no list and stores an empty value.
+    ''' </summary>
+    Private Sub ResidueDataGridView_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResidueDataGridView.CurrentCellChanged
+        If ResidueDataGridView.CurrentRow IsNot Nothing Then ResidueInputComboBox.SelectedItem = ResidueDataGridView.CurrentRow.Cells(ResidueInputColumn.Index).Value
+    End Sub
+
+    Private Sub ResidueInputComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResidueInputComboBox.SelectedIndexChanged
+        ' Mono raises SelectionChangeCommitted for a click in the list only, not for the arrow keys.
+        If ResidueInputComboBox.SelectedIndex >= 0 Then ResidueDataGridView.CurrentRow.Cells(ResidueInputColumn.Index).Value = ResidueInputComboBox.SelectedItem
     End Sub
 
     Private Sub DiscardButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DiscardButton.Click

@@ -30,10 +30,22 @@ Public Class Substanzen
                Formular()(3, 1).Value = "0.9"
                Formular()(3, 3).Value = "0.5"
                Formular()(3, 6).Value = "0.2"
+               Formular()(2, 3).Value = ""
+               s.SaveButton.PerformClick()
+               Assert.Equal("The residue input value of Soybean (meal) is not one of STMR-P, STMR, MRL, HR-P, HR.", Meldungen.Last)
+               Assert.Equal(3, Haupt.SubstanceListBox.Items.Count)
+               Formular().CurrentCell = Formular()(0, 1)
+               Assert.Equal("STMR", s.ResidueInputComboBox.SelectedItem)
+               s.ResidueInputComboBox.SelectedItem = "HR"
+               Formular().CurrentCell = Formular()(0, 3)
+               s.ResidueInputComboBox.SelectedItem = "MRL"
                s.SaveButton.PerformClick()
                Assert.True(Haupt.Enabled)
                Assert.Equal("Substance D", Haupt.SubstanceListBox.SelectedItem)
                Assert.Equal({"Maize (grain)", "Soybean (meal)", "Pea (dry seed)"}, Liste(Haupt.AvailCompListBox))
+               Haupt.DetailsButton.PerformClick()
+               Assert.Equal({"HR", "MRL", "HR"}, MyProject.Forms.FeedComponents.ComponentsDataGridView.Rows.Cast(Of DataGridViewRow).Select(Function(z) z.Cells("ResidueInput").Value))
+               MyProject.Forms.FeedComponents.Close()
                Haupt.All_inButton.PerformClick()
                Haupt.OptimizeButton.PerformClick()
                Assert.Equal("Maximum dietary burden based on Substance D is 0.606 mg/kg.", Haupt.ResultRichTextBox.Text)
@@ -52,11 +64,22 @@ Public Class Substanzen
                s.NameTextBox.Text = "Substance B2"
                Formular()(3, 1).Value = "0.3"
                Formular()(3, 7).Value = "0"
+               Formular().CurrentCell = Formular()(0, 3)
+               s.ResidueInputComboBox.SelectedItem = "HR"
                s.SaveButton.PerformClick()
                Assert.Equal({"Substance A", "Substance B2", "Substance C"}, Liste(Haupt.SubstanceListBox))
                Assert.Equal(1, Haupt.SubstanceListBox.SelectedIndex)
                Assert.Equal({"Wheat (grain)", "Maize (grain)", "Barley (grain)", "Soybean (meal)", "Rapeseed (oil)", "Pea (dry seed)"}, Liste(Haupt.AvailCompListBox))
+               Haupt.DetailsButton.PerformClick()
+               Assert.Equal("HR", MyProject.Forms.FeedComponents.ComponentsDataGridView("ResidueInput", 3).Value)
+               MyProject.Forms.FeedComponents.Close()
+               Haupt.SaveToolStripMenuItem.PerformClick()
            End Sub)
+        Using cn As New System.Data.SQLite.SQLiteConnection("Data Source=" & Datenbank), cmd As New System.Data.SQLite.SQLiteCommand("SELECT ResidueInputValue_1 FROM Feedstuff WHERE Crop = @Crop", cn)
+            cn.Open()
+            cmd.Parameters.AddWithValue("@Crop", "Soybean")
+            Assert.Equal(4L, cmd.ExecuteScalar())
+        End Using
     End Sub
 
     <Fact>
