@@ -36,6 +36,8 @@ Module Allgemein
     Public Trockenmassedatenmatrix(1000) As Double
     Public ArtSchadstoffdatenmatrix(1000) As Integer
     Public Kategoriedatenmatrix(1000) As String
+    Public Commoditydatenmatrix(1000) As String
+    Public Futternamedatenmatrix(1000) As String
     Public IFNCodedatenmatrix(1000) As String
 
     ' Components in the optimization

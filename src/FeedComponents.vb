@@ -39,15 +39,16 @@ Public Class FeedComponents
             For j As Integer = 0 To rws - 1
                 h = h + .Rows(j).Height
             Next j
-            ' The bitmap is the sum of column widths and row heights plus a 10 px margin, e.g.
-            ' three 24 px rows give h = 82.
-            h = h + 10
+            ' The bitmap is the sum of column widths, and of the header and row heights, plus a
+            ' 10 px margin, e.g. a 24 px header and three 24 px rows give h = 106.
+            h = h + .ColumnHeadersHeight + 10
             w = w + 10
             Dim bm As New Bitmap(w, h)
             .DrawToBitmap(bm, New Rectangle(0, 0, w, h))
 
             ' HasMorePages is never set, so the printout is always one page.
             e.Graphics.DrawImage(bm, 0, 0)
+            bm.Dispose()
             .Columns("Info").Visible = True
         End With
     End Sub

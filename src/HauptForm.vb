@@ -122,6 +122,7 @@ Public Class HauptForm
             cn.Close()
         Catch ex As Exception
             MsgBox(ex.ToString)
+            cn.Close()
         End Try
 
         AnzahlFutterkomponenten = 0
@@ -240,6 +241,8 @@ Public Class HauptForm
                 Trockenmassedatenmatrix(j) = Trockenmassematrix(i)
                 ArtSchadstoffdatenmatrix(j) = ArtSchadstoffwert(SubstanceListBox.SelectedIndex, i)
                 Kategoriedatenmatrix(j) = Kategoriematrix(i)
+                Commoditydatenmatrix(j) = Commoditymatrix(i)
+                Futternamedatenmatrix(j) = Futternamematrix(i)
             End If
         Next
     End Sub
@@ -385,8 +388,8 @@ Public Class HauptForm
                 ' match overwrites the same slot and the last one wins.
                 If OptCompListBox.Items.Item(i) = AvailCompListBox.Items.Item(Zeiger) Then
                     Kategorie(i + 1) = Kategoriedatenmatrix(Zeiger + 1)
-                    Commodity(i + 1) = Commoditymatrix(Zeiger + 1)
-                    Futtername(i + 1) = Futternamematrix(Zeiger + 1)
+                    Commodity(i + 1) = Commoditydatenmatrix(Zeiger + 1)
+                    Futtername(i + 1) = Futternamedatenmatrix(Zeiger + 1)
                     BenutzteArtSchadstoff(i + 1) = ArtSchadstoffdatenmatrix(Zeiger + 1)
                     For j = 1 To 2
                         Matrix(j, i + 1) = Datenmatrix(j, Zeiger + 1)
@@ -456,8 +459,8 @@ Public Class HauptForm
         Dim I As Integer = 0
         Dim J As Integer = 0
 
-        For I = 1 To AnzahlFutterkomponenten + 2
-            For J = 1 To AnzahlFutterkomponenten + 2
+        For I = 1 To AnzahlbenutzteFutterkomponenten + 2
+            For J = 1 To AnzahlbenutzteFutterkomponenten + 2
                 If I = J Then
                     EMatrix(I, J) = 1
                 Else
@@ -803,7 +806,7 @@ Public Class HauptForm
             SubstanceListBox.SelectedIndex = SubstanceListBox.Items.Count - 1
         Else
             DelButton.Enabled = False
-
+            SubstanceListBox.SelectedIndex = 0
         End If
     End Sub
 

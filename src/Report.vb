@@ -506,8 +506,8 @@ Public Class Report
                 Dim iMarginWidth As Integer = 0
                 Dim iMarginHeight As Integer = 0
 
-                ' The bitmap is sized to the sum of column widths and row heights, plus 10 for
-                ' padding.
+                ' The bitmap is sized to the sum of column widths, and of the header and row
+                ' heights, plus 10 for padding.
                 For iColIdx = 0 To iColCount - 1
                     iMarginWidth += .Columns(iColIdx).Width
                 Next
@@ -517,7 +517,7 @@ Public Class Report
 
                 'Increase the width and height of the area to compensate for padding.
                 iMarginWidth += 10
-                iMarginHeight += 10
+                iMarginHeight += .ColumnHeadersHeight + 10
 
                 'Calculate and store the size of the resulting image.
                 Dim resultSize As New Drawing.Bitmap(iMarginWidth, iMarginHeight)
@@ -529,6 +529,7 @@ Public Class Report
                                                            iMarginHeight))
 
                 e.Graphics.DrawImage(resultSize, 0, 0)
+                resultSize.Dispose()
             End With
 
         End If
@@ -567,6 +568,7 @@ Public Class Report
                     ' PrintPage is called again for the next page and continues at iOffset.
                     e.HasMorePages = True
                 End If
+                myBrush.Dispose()
             End With
 
         End If

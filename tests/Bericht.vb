@@ -136,6 +136,7 @@ Public Class Bericht
             Dim gedruckt = GedrucktesPDF(vorher)
             If reiter = 0 Then Assert.Contains("Dietary Burden Calculation", gedruckt)
         Next
+        UI(Sub() Pruefe_gedruckte_Tabelle(MyProject.Forms.Report.PrintDocument1, MyProject.Forms.Report.DruckenToolStripButton, MyProject.Forms.Report.ResultDataGridView))
     End Sub
 
     <Fact>

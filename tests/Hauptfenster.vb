@@ -68,6 +68,16 @@ Public Class Hauptfenster
                Assert.StartsWith("The problem is not solvable.", Meldungen.Last)
                Assert.False(Haupt.ReportButton.Visible)
            End Sub)
+        ' Five unloaded components: 7 + 5 in the optimization, more than the 9 feed components + 2.
+        ' Blood meal, the last one, keeps its cap of 5 % (0.777 from the same solver).
+        Starte(start:=False)
+        Datenbank_aendern("INSERT INTO UnloadedFeedcomponents SELECT * FROM UnloadedFeedcomponents")
+        Datenbank_aendern("INSERT INTO UnloadedFeedcomponents VALUES (?, ?, ?, ?, ?, ?, ?)", "Animal products", "Blood", "meal", 1, 90, 5, 5)
+        UI(Sub()
+               MyProject.Forms.InfoScreen.StartButton.PerformClick()
+               Optimiere(0, False)
+               Assert.Equal("Maximum dietary burden based on Substance A is 0.777 mg/kg.", Haupt.ResultRichTextBox.Text)
+           End Sub)
     End Sub
 
     <Fact>
@@ -113,6 +123,7 @@ Public Class Hauptfenster
         GedrucktesPDF(vorher)
         UI(Sub()
                Dim d = MyProject.Forms.FeedComponents
+               Pruefe_gedruckte_Tabelle(d.PrintDocument1, d.DruckenToolStripButton, d.ComponentsDataGridView)
                d.HilfeToolStripButton.PerformClick()
                Assert.Contains("selected substance Substance A.", Meldungen.Last)
                d.DoneButton.PerformClick()

@@ -151,6 +151,31 @@ Public Module Hilfen
         o.GetType().GetMethod(methode, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(o, {e})
     End Sub
 
+    ''' <summary>Changes the database before the program reads it; the values are the statement's ? in order.</summary>
+    Public Sub Datenbank_aendern(ByVal sql As String, ByVal ParamArray werte As Object())
+        Using cn As New System.Data.SQLite.SQLiteConnection("Data Source=" & Datenbank), cmd As New System.Data.SQLite.SQLiteCommand(sql, cn)
+            cn.Open()
+            For Each w In werte
+                cmd.Parameters.Add(New System.Data.SQLite.SQLiteParameter With {.Value = w})
+            Next
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>Prints through the form's print button into a preview and checks that the first page
+    ''' shows the grid down to the bottom of its last row.</summary>
+    Public Sub Pruefe_gedruckte_Tabelle(ByVal dokument As Drawing.Printing.PrintDocument, ByVal knopf As ToolStripButton, ByVal g As DataGridView)
+        Dim vorschau As New Drawing.Printing.PreviewPrintController
+        dokument.PrintController = vorschau
+        knopf.PerformClick()
+        Dim seite = CType(vorschau.GetPreviewPageInfo()(0).Image, Drawing.Bitmap)
+        Dim y = seite.Height - 1
+        While y > 0 AndAlso Enumerable.Range(0, seite.Width).All(Function(x) seite.GetPixel(x, y).ToArgb() = Drawing.Color.White.ToArgb())
+            y -= 1
+        End While
+        Assert.True(y + 1 >= g.ColumnHeadersHeight + g.Rows.Cast(Of DataGridViewRow).Sum(Function(z) z.Height), "The printout ends at line " & y & ".")
+    End Sub
+
     Public Function PDFs() As String()
         Dim d = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Return If(IO.Directory.Exists(d), IO.Directory.GetFiles(d, "*.pdf"), New String() {})

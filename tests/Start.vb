@@ -22,5 +22,10 @@ Public Class Start
                MyProject.Forms.InfoScreen.ExitButton.PerformClick()
            End Sub)
         Assert.True(Beendet())
+        ' Feedstuff has no residue columns for a fourth substance: only the feed query fails.
+        Starte(start:=False)
+        Datenbank_aendern("INSERT INTO Substances VALUES (?)", "Substance D")
+        UI(Sub() MyProject.Forms.InfoScreen.StartButton.PerformClick())
+        Assert.Contains("no such column: ResidueInputValue_3", Assert.Single(Meldungen))
     End Sub
 End Class

@@ -104,6 +104,12 @@ Public Class Substanzen
                Assert.Equal(KomponentenVonC, Liste(Haupt.AvailCompListBox))
                Haupt.SubstanceListBox.SelectedIndex = 0
                Assert.Equal(KomponentenVonA, Liste(Haupt.AvailCompListBox))
+               Haupt.DelButton.PerformClick()
+               Assert.Equal("Substance C", Haupt.SubstanceListBox.SelectedItem)
+               Assert.Equal(KomponentenVonC, Liste(Haupt.AvailCompListBox))
+               Haupt.All_inButton.PerformClick()
+               Haupt.OptimizeButton.PerformClick()
+               Assert.Contains("based on Substance C is", Haupt.ResultRichTextBox.Text)
            End Sub)
     End Sub
 
