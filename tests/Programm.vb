@@ -59,12 +59,7 @@ Public Module Programm
         If neueDatenbank Then
             Directory.CreateDirectory(Path.GetDirectoryName(Datenbank))
             File.Delete(Datenbank)
-            Using cn As New System.Data.SQLite.SQLiteConnection("Data Source=" & Datenbank)
-                cn.Open()
-                Using cmd As New System.Data.SQLite.SQLiteCommand(File.ReadAllText(Path.Combine(Quellordner(), "DietaryBurdenCalculator.sql")), cn)
-                    cmd.ExecuteNonQuery()
-                End Using
-            End Using
+            Datenbank_aendern(File.ReadAllText(Path.Combine(Quellordner(), "DietaryBurdenCalculator.sql")))
         End If
         ' A new process starts with these at their defaults.
         NumUnloadedComponent = 0
@@ -151,7 +146,7 @@ Public Module Hilfen
         o.GetType().GetMethod(methode, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(o, {e})
     End Sub
 
-    ''' <summary>Changes the database before the program reads it; the values are the statement's ? in order.</summary>
+    ''' <summary>Runs SQL on the database that the program reads; the values are the statement's ? in order.</summary>
     Public Sub Datenbank_aendern(ByVal sql As String, ByVal ParamArray werte As Object())
         Using cn As New System.Data.SQLite.SQLiteConnection("Data Source=" & Datenbank), cmd As New System.Data.SQLite.SQLiteCommand(sql, cn)
             cn.Open()
