@@ -158,14 +158,14 @@ Public Module Hilfen
     End Sub
 
     ''' <summary>Prints through the form's print button into a preview and checks that the first page
-    ''' shows the grid down to the bottom of its last row.</summary>
+    ''' shows the grid, at its left edge, down to the bottom of its last row.</summary>
     Public Sub Pruefe_gedruckte_Tabelle(ByVal dokument As Drawing.Printing.PrintDocument, ByVal knopf As ToolStripButton, ByVal g As DataGridView)
         Dim vorschau As New Drawing.Printing.PreviewPrintController
         dokument.PrintController = vorschau
         knopf.PerformClick()
         Dim seite = CType(vorschau.GetPreviewPageInfo()(0).Image, Drawing.Bitmap)
         Dim y = seite.Height - 1
-        While y > 0 AndAlso Enumerable.Range(0, seite.Width).All(Function(x) seite.GetPixel(x, y).ToArgb() = Drawing.Color.White.ToArgb())
+        While y > 0 AndAlso seite.GetPixel(1, y).ToArgb() = Drawing.Color.White.ToArgb()
             y -= 1
         End While
         Assert.True(y + 1 >= g.ColumnHeadersHeight + g.Rows.Cast(Of DataGridViewRow).Sum(Function(z) z.Height), "The printout ends at line " & y & ".")
