@@ -10,4 +10,5 @@ pgrep -x cupsd > /dev/null || cupsd
 for i in $(seq 50); do lpstat -r > /dev/null 2>&1 && break; sleep 0.2; done
 lpadmin -p PDF -v cups-pdf:/ -E -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
 lpoptions -d PDF > /dev/null
-MONO_IOMAP=all xvfb-run -a dotnet test tests/Tests.vbproj
+# -noreset: the tests' first X connection closes again; a resetting Xvfb then now and then refuses the next one.
+MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24 -noreset" dotnet test tests/Tests.vbproj

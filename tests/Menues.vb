@@ -22,7 +22,7 @@ Public Class Menues
         Starte()
         UI(Sub() Haupt.HelpToolStripMenuItem.PerformClick())
         ' The program's own output folder, built in the same configuration as the tests.
-        Dim ausgabe = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Dim ausgabe = New DirectoryInfo(Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location))
         Dim chm = Path.Combine(Quellordner(), "bin", ausgabe.Parent.Name, ausgabe.Name, "Help.chm")
         Dim p = Process.Start(New ProcessStartInfo("chmls", "-p -n list """ & chm & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim liste = p.StandardOutput.ReadToEnd()

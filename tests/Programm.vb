@@ -90,7 +90,7 @@ Public Module Programm
     End Function
 
     Public Function Quellordner() As String
-        Dim d = AppDomain.CurrentDomain.BaseDirectory
+        Dim d = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location)
         While Not File.Exists(Path.Combine(d, "src", "DietaryBurdenCalculator.sql"))
             d = Path.GetDirectoryName(d.TrimEnd(Path.DirectorySeparatorChar))
         End While
