@@ -78,22 +78,22 @@ Public Class HauptForm
 
         Dim j As Integer = -1
         ' Room for four species rows. A fifth row would overrun these arrays.
-        Dim Lipid_carp(3) As Double
-        Dim Protein_carp(3) As Double
+        Dim Target_Lipid(3) As Double
+        Dim Target_Protein(3) As Double
 
         For Each Row In dt.Rows
             j = j + 1
             Fischname(j) = Row("Name")
-            Lipid_carp(j) = Row("Target_Lipid")
-            Protein_carp(j) = Row("Target_Protein")
+            Target_Lipid(j) = Row("Target_Lipid")
+            Target_Protein(j) = Row("Target_Protein")
         Next
 
         ' The upper bound is read once when the loop starts, so this copies rows 0 to the last
         ' index read. Column 0 is carp and column 1 is trout, so the order of the Species rows
         ' decides which species is which.
         For j = 0 To j
-            Bedarfsmatrix(1, j) = Lipid_carp(j)
-            Bedarfsmatrix(2, j) = Protein_carp(j)
+            Bedarfsmatrix(1, j) = Target_Lipid(j)
+            Bedarfsmatrix(2, j) = Target_Protein(j)
         Next
         dt.Clear()
 
@@ -851,7 +851,7 @@ Public Class HauptForm
         ResultRichTextBox.Visible = False
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
+    Private Sub InfoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InfoToolStripMenuItem.Click
 
     End Sub
     Private Sub HelpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripMenuItem.Click
@@ -918,7 +918,7 @@ Public Class HauptForm
 
     End Sub
 
-    Private Sub SubstanceInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SpeciesInfo.Click
+    Private Sub SpeciesInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SpeciesInfo.Click
         Dim output As String = ""
         output = "The two species differ in their dietary needs:" & vbCr
         output = output & "Target content for Common carp: " & Bedarfsmatrix(1, 0).ToString("0") & " % crude fat and " _

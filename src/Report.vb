@@ -228,20 +228,20 @@ Public Class Report
     ''' </summary>
     Public Sub DrawChart()
 
-        Dim selected_isSelected As Integer
+        Dim Komponente As Integer
         Dim nindex, nindex_unloaded As Integer
 
         If ChartResultComboBox.SelectedIndex = 0 Then
-            For selected_isSelected = 1 To AnzahlbenutzteFutterkomponenten Step 1
-                Vektor(selected_isSelected) = Ergebnisvektor(selected_isSelected)
+            For Komponente = 1 To AnzahlbenutzteFutterkomponenten Step 1
+                Vektor(Komponente) = Ergebnisvektor(Komponente)
             Next
         End If
 
         ' Uses the same load formula as the report and table, so it relies on summe from
         ' Berichtschreiben.
         If ChartResultComboBox.SelectedIndex = 1 Then
-            For selected_isSelected = 1 To AnzahlbenutzteFutterkomponenten Step 1
-                Vektor(selected_isSelected) = Ergebnisvektor(selected_isSelected) * Zielfunktion(selected_isSelected) / summe * 100
+            For Komponente = 1 To AnzahlbenutzteFutterkomponenten Step 1
+                Vektor(Komponente) = Ergebnisvektor(Komponente) * Zielfunktion(Komponente) / summe * 100
             Next
         End If
 
@@ -503,33 +503,33 @@ Public Class Report
                 Dim iRowCount As Integer = .Rows.Count
                 Dim iColIdx As Integer
                 Dim iRowIdx As Integer
-                Dim iMarginWidth As Integer = 0
-                Dim iMarginHeight As Integer = 0
+                Dim iImageWidth As Integer = 0
+                Dim iImageHeight As Integer = 0
 
                 ' The bitmap is sized to the sum of column widths, and of the header and row
                 ' heights, plus 10 for padding.
                 For iColIdx = 0 To iColCount - 1
-                    iMarginWidth += .Columns(iColIdx).Width
+                    iImageWidth += .Columns(iColIdx).Width
                 Next
                 For iRowIdx = 0 To iRowCount - 1
-                    iMarginHeight += .Rows(iRowIdx).Height
+                    iImageHeight += .Rows(iRowIdx).Height
                 Next
 
                 'Increase the width and height of the area to compensate for padding.
-                iMarginWidth += 10
-                iMarginHeight += .ColumnHeadersHeight + 10
+                iImageWidth += 10
+                iImageHeight += .ColumnHeadersHeight + 10
 
                 'Calculate and store the size of the resulting image.
-                Dim resultSize As New Drawing.Bitmap(iMarginWidth, iMarginHeight)
+                Dim resultBitmap As New Drawing.Bitmap(iImageWidth, iImageHeight)
 
                 'Draw the contents of the DataGridView to the specified bitmap.
-                .DrawToBitmap(resultSize, _
+                .DrawToBitmap(resultBitmap, _
                               New System.Drawing.Rectangle(0, 0, _
-                                                           iMarginWidth, _
-                                                           iMarginHeight))
+                                                           iImageWidth, _
+                                                           iImageHeight))
 
-                e.Graphics.DrawImage(resultSize, 0, 0)
-                resultSize.Dispose()
+                e.Graphics.DrawImage(resultBitmap, 0, 0)
+                resultBitmap.Dispose()
             End With
 
         End If
