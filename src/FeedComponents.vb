@@ -82,7 +82,7 @@ Public Class FeedComponents
                 ' Data arrays are 1-based, so list item i reads index i + 1. The first two
                 ' Datenmatrix rows hold lipid and protein, and substance rows start at
                 ' SelectedIndex + 3.
-                .Rows.Add(Kategoriedatenmatrix(i + 1).ToString, HauptForm.AvailCompListBox.Items(i), Format(Datenmatrix(1, i + 1), "0.00"), Format(Datenmatrix(2, i + 1), "0.00"), Format(Trockenmassedatenmatrix(i + 1), "0.00"), _
+                .Rows.Add(Kategoriedatenmatrix(i + 1), HauptForm.AvailCompListBox.Items(i), Format(Datenmatrix(1, i + 1), "0.00"), Format(Datenmatrix(2, i + 1), "0.00"), Format(Trockenmassedatenmatrix(i + 1), "0.00"), _
                            Format(Restriktionsdatenmatrix(i + 1, 0), "0.00"), Format(Restriktionsdatenmatrix(i + 1, 1), "0.00"), _
                            ArtSchadstoffwertName(ArtSchadstoffdatenmatrix(i + 1)), Format(Datenmatrix(HauptForm.SubstanceListBox.SelectedIndex + 3, i + 1), ""))
             Next i
@@ -97,7 +97,6 @@ Public Class FeedComponents
 
     Private Sub SpeichernToolStripButton_Click(sender As Object, e As System.EventArgs) Handles SpeichernToolStripButton.Click
         Dim f As New SaveFileDialog
-        Dim fileString As String = ""
         f.Filter = "txt files (*.txt)|*.txt"
         f.FilterIndex = 2
         f.FileName = "Feedcomponents.txt"
@@ -144,8 +143,7 @@ Public Class FeedComponents
         Dim InformationText As String = "A feed component is characterized by its percentages of protein and lipid concentrate (in dry matter), its dry matter contents and the maximum percentages of diet in feed for common carp respectively rainbow trout, as well as the residue input value and residue value. This table contains all feed components that have a positive residue value entry (greater than zero) with respect to the selected substance " + HauptForm.SubstanceListBox.SelectedItem + "."
         Dim InformationCaption As String = "Information"
         Dim InformationButtons As MessageBoxButtons = MessageBoxButtons.OK
-        Dim InformationResult As DialogResult
-        InformationResult = MessageBox.Show(InformationText, InformationCaption, InformationButtons)
+        MessageBox.Show(InformationText, InformationCaption, InformationButtons)
     End Sub
 
     Private Sub ComponentsDataGridView_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles ComponentsDataGridView.CellClick

@@ -229,7 +229,7 @@ Public Class HauptForm
             ' k+1, which Laden relies on.
             If Futtermatrix(Zeiger, i) > 0 Then
                 j = j + 1
-                AvailCompListBox.Items.Add(Futternamematrix(i).ToString & " (" & Commoditymatrix(i).ToString & ")")
+                AvailCompListBox.Items.Add(Futternamematrix(i) & " (" & Commoditymatrix(i) & ")")
                 UsedDescription(j) = Description(i)
                 Datenmatrix(1, j) = Futtermatrix(1, i)
                 Datenmatrix(2, j) = Futtermatrix(2, i)
@@ -340,25 +340,21 @@ Public Class HauptForm
             Exit Sub
         End If
 
-        Dim hilf As RichTextBox
-
-        hilf = ResultRichTextBox
         ResultRichTextBox.Clear()
 
         ' A burden above 0.1 mg/kg is shown in red and anything else in black. The figure is the
         ' optimum for the chosen substance and species.
         If Schadstoffgehalt > 0.1 Then
-            hilf.Text = "Maximum dietary burden based on " & SubstanceListBox.SelectedItem.ToString & " is " & Format(Schadstoffgehalt, "0.000") & " mg/kg."
-            hilf.Select(0, hilf.TextLength)
-            hilf.ForeColor = Color.Red
+            ResultRichTextBox.Text = "Maximum dietary burden based on " & SubstanceListBox.SelectedItem.ToString & " is " & Format(Schadstoffgehalt, "0.000") & " mg/kg."
+            ResultRichTextBox.Select(0, ResultRichTextBox.TextLength)
+            ResultRichTextBox.ForeColor = Color.Red
         Else
-            hilf.Text = "Maxium dietary burden based on " & SubstanceListBox.SelectedItem.ToString & " is " & Format(Schadstoffgehalt, "0.000") & " mg/kg."
-            hilf.Select(0, hilf.TextLength)
-            hilf.ForeColor = Color.Black
+            ResultRichTextBox.Text = "Maxium dietary burden based on " & SubstanceListBox.SelectedItem.ToString & " is " & Format(Schadstoffgehalt, "0.000") & " mg/kg."
+            ResultRichTextBox.Select(0, ResultRichTextBox.TextLength)
+            ResultRichTextBox.ForeColor = Color.Black
         End If
 
-        hilf.Visible = True
-        hilf = Nothing
+        ResultRichTextBox.Visible = True
 
         ReportButton.Visible = True
 
@@ -884,7 +880,6 @@ Public Class HauptForm
 
     Sub RestoreDataBase()
         Dim SQLAbfrage As String = ""
-        SQLAbfrage = ""
         ' The working tables are replaced by copies of the _original tables. Only the file changes
         ' here; the lists and arrays in memory keep the data they hold.
         SQLAbfrage = SQLAbfrage & "DROP TABLE IF EXISTS Substances; DROP TABLE IF EXISTS Feedstuff;"
@@ -895,7 +890,6 @@ Public Class HauptForm
         Dim SQLCmd As New SQLiteCommand
         Dim da As New SQLiteDataAdapter()
         Dim cn As New SQLiteConnection("Data Source=" & path)
-        Dim bs As New BindingSource()
         Dim dt As New DataTable
 
         Try

@@ -125,7 +125,7 @@ Public Class Report
         ' Unloaded components are not in OptCompListBox and are listed from their own 1-based
         ' arrays.
         For Index_unloaded = 1 To NumUnloadedComponent
-            Bericht.Append(" " + UnloadedComponent_Name(Index_unloaded).ToString + "(" + UnloadedComponent_Commodity(Index_unloaded).ToString + ")" + vbTab + Format(Restriktion(AnzahlbenutzteFutterkomponenten - (NumUnloadedComponent - Index_unloaded)), "0.00") + "%")
+            Bericht.Append(" " + UnloadedComponent_Name(Index_unloaded) + "(" + UnloadedComponent_Commodity(Index_unloaded) + ")" + vbTab + Format(Restriktion(AnzahlbenutzteFutterkomponenten - (NumUnloadedComponent - Index_unloaded)), "0.00") + "%")
             Bericht.AppendLine()
         Next
 
@@ -197,7 +197,7 @@ Public Class Report
         For Index_unloaded = 1 To NumUnloadedComponent
             ' Unloaded components occupy the last slots of Ergebnisvektor. With 10 used components
             ' and 2 unloaded, Index_unloaded 1 maps to slot 9 and 2 maps to slot 10.
-            Bericht.Append(" " + UnloadedComponent_Name(Index_unloaded).ToString + "(" + UnloadedComponent_Commodity(Index_unloaded).ToString + ")" + vbTab + Format(Ergebnisvektor(AnzahlbenutzteFutterkomponenten - (NumUnloadedComponent - Index_unloaded)), "0.00") + "%")
+            Bericht.Append(" " + UnloadedComponent_Name(Index_unloaded) + "(" + UnloadedComponent_Commodity(Index_unloaded) + ")" + vbTab + Format(Ergebnisvektor(AnzahlbenutzteFutterkomponenten - (NumUnloadedComponent - Index_unloaded)), "0.00") + "%")
             Bericht.AppendLine()
             summe = summe + Ergebnisvektor(AnzahlbenutzteFutterkomponenten - (NumUnloadedComponent - Index_unloaded)) * Zielfunktion(AnzahlbenutzteFutterkomponenten - (NumUnloadedComponent - Index_unloaded))
         Next
@@ -214,7 +214,7 @@ Public Class Report
         Next
 
         For Index_unloaded = 1 To NumUnloadedComponent
-            Bericht.Append(" " + UnloadedComponent_Name(Index_unloaded).ToString + "(" + UnloadedComponent_Commodity(Index_unloaded).ToString + ")" + vbTab + Format(Ergebnisvektor(AnzahlbenutzteFutterkomponenten - (NumUnloadedComponent - Index_unloaded)) * Zielfunktion(AnzahlbenutzteFutterkomponenten - (NumUnloadedComponent - Index_unloaded)) / summe * 100, "0.00") + "%")
+            Bericht.Append(" " + UnloadedComponent_Name(Index_unloaded) + "(" + UnloadedComponent_Commodity(Index_unloaded) + ")" + vbTab + Format(Ergebnisvektor(AnzahlbenutzteFutterkomponenten - (NumUnloadedComponent - Index_unloaded)) * Zielfunktion(AnzahlbenutzteFutterkomponenten - (NumUnloadedComponent - Index_unloaded)) / summe * 100, "0.00") + "%")
             Bericht.AppendLine()
         Next
 
@@ -306,14 +306,14 @@ Public Class Report
                 ' Datenmatrix is in the order of AvailCompListBox, so the column is found there by
                 ' text, as Laden does.
                 Spalte = HauptForm.AvailCompListBox.Items.IndexOf(HauptForm.OptCompListBox.Items(component)) + 1
-                .Rows.Add(Kategorie(component + 1).ToString, HauptForm.OptCompListBox.Items(component), Format(Datenmatrix(1, Spalte), "0.00"), Format(Datenmatrix(2, Spalte), "0.00"), Format(Restriktion(component + 1), "0.00"), ArtSchadstoffwertName(BenutzteArtSchadstoff(component + 1)), Format(Datenmatrix(HauptForm.SubstanceListBox.SelectedIndex + 3, Spalte), ""), Format(Ergebnisvektor(component + 1), "0.00"), Format(Ergebnisvektor(component + 1) * Zielfunktion(component + 1) / summe * 100, "0.00"))
+                .Rows.Add(Kategorie(component + 1), HauptForm.OptCompListBox.Items(component), Format(Datenmatrix(1, Spalte), "0.00"), Format(Datenmatrix(2, Spalte), "0.00"), Format(Restriktion(component + 1), "0.00"), ArtSchadstoffwertName(BenutzteArtSchadstoff(component + 1)), Format(Datenmatrix(HauptForm.SubstanceListBox.SelectedIndex + 3, Spalte), ""), Format(Ergebnisvektor(component + 1), "0.00"), Format(Ergebnisvektor(component + 1) * Zielfunktion(component + 1) / summe * 100, "0.00"))
             Next
             NumFeedComp = HauptForm.OptCompListBox.Items.Count
 
             ' Unloaded components have no residue input, so their residue column is the fixed text
             ' "0".
             For nindex_unloaded = 1 To NumUnloadedComponent Step 1
-                .Rows.Add(UnloadedComponent_Category(nindex_unloaded), UnloadedComponent_Name(nindex_unloaded) + " (" + UnloadedComponent_Commodity(nindex_unloaded).ToString + ")", Format(UnloadedComponent_Lipid(nindex_unloaded), "0.00"), Format(UnloadedComponent_Protein(nindex_unloaded), "0.00"), Format(Restriktion(nindex_unloaded + NumFeedComp), "0.00"), ArtSchadstoffwertName(BenutzteArtSchadstoff(nindex_unloaded)), "0", Format(Ergebnisvektor(nindex_unloaded + NumFeedComp), "0.00"), Format(Ergebnisvektor(nindex_unloaded + NumFeedComp) * Zielfunktion(nindex_unloaded + NumFeedComp) / summe * 100, "0.00"))
+                .Rows.Add(UnloadedComponent_Category(nindex_unloaded), UnloadedComponent_Name(nindex_unloaded) + " (" + UnloadedComponent_Commodity(nindex_unloaded) + ")", Format(UnloadedComponent_Lipid(nindex_unloaded), "0.00"), Format(UnloadedComponent_Protein(nindex_unloaded), "0.00"), Format(Restriktion(nindex_unloaded + NumFeedComp), "0.00"), ArtSchadstoffwertName(BenutzteArtSchadstoff(nindex_unloaded)), "0", Format(Ergebnisvektor(nindex_unloaded + NumFeedComp), "0.00"), Format(Ergebnisvektor(nindex_unloaded + NumFeedComp) * Zielfunktion(nindex_unloaded + NumFeedComp) / summe * 100, "0.00"))
             Next
 
             .ReadOnly = True
@@ -651,6 +651,6 @@ Public Class Report
         messageCaption = "Information"
         messageButton = MessageBoxButtons.OK
 
-        Dim messageResult As DialogResult = MessageBox.Show(messageText, messageCaption, messageButton)
+        MessageBox.Show(messageText, messageCaption, messageButton)
     End Sub
 End Class
